@@ -131,13 +131,13 @@ Friend Class frmIRCal_SA
     Dim mobjprograms As FRRobot.FRCPrograms
     Dim mobjProg As FRRobot.FRCProgram
     Dim mobjProgVars As FRRobot.FRCVars
-    WithEvents mobjrobot As FRRobot.FRCRobot
+    Friend WithEvents mobjrobot As FRRobot.FRCRobot
 
     ''' <summary>
     ''' The packet event created here is the source of the target positions handled by
     ''' mobjMyEvent_Receive.
     ''' </summary>
-    Private Sub mobjRobot_Connect()
+    Private Sub mobjRobot_Connect() Handles mobjrobot.Connect
 
         mobjMyEvent = mobjrobot.CreatePacketEvent(FRRobot.FREPacketEventConstants.frSSC_KAREL)
 
