@@ -30,6 +30,7 @@ Module modMakeDH
         Else
             bTP = "LEICAMOV"
         End If
+        getD = frmIRCal_SA.mobjrobot.Programs.Item(bTP).Variables.Item(strng).Value
 
     End Function
     ''' <summary>
