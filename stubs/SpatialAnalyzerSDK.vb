@@ -90,7 +90,7 @@ Namespace SpatialAnalyzerSDK
                     points(Join(args("Point Name"), "::")) = CType(args("Working Coordinates"), Double()).Clone()
                 Case "Measure Existing Single Point"
                     Dim target = Find(args("Existing Target ID"))
-                    If target Is Nothing OrElse Math.Sqrt(target(0) ^ 2 + target(1) ^ 2 + target(2) ^ 2) > TrackerRange Then
+                    If target Is Nothing OrElse Distance(target) > TrackerRange Then
                         result = DoneFatalError
                     Else
                         Dim group = CType(args("Group name for new point"), String())
@@ -105,7 +105,7 @@ Namespace SpatialAnalyzerSDK
                             Continue For
                         End If
                         Dim point = points(name)
-                        Dim u = 0.015 + 0.000006 * Math.Sqrt(point(0) ^ 2 + point(1) ^ 2 + point(2) ^ 2)
+                        Dim u = 0.015 + 0.000006 * Distance(point)
                         points(name) = {point(0), point(1), point(2), u, u, u, Math.Sqrt(3 * u * u)}
                     Next
                 Case "Get Point Properties"
@@ -145,6 +145,11 @@ Namespace SpatialAnalyzerSDK
             Dim point As Double() = Nothing
             points.TryGetValue(Join(pointName, "::"), point)
             Return point
+        End Function
+
+        ''' <summary>The point's distance from the tracker at the origin.</summary>
+        Private Shared Function Distance(point As Double()) As Double
+            Return Math.Sqrt(point(0) ^ 2 + point(1) ^ 2 + point(2) ^ 2)
         End Function
 
         ''' <summary>The non-empty entries of a list that comes wrapped in a VariantWrapper.</summary>
