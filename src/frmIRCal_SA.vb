@@ -310,9 +310,9 @@ Friend Class frmIRCal_SA
         Dz = GoToZ - SaMeasureZ
 
         Dxyz = System.Math.Sqrt(Dx * Dx + Dy * Dy + Dz * Dz)
-        txtLX.Text = SaMeasureX 'update measured point cordinate
-        txtLY.Text = SaMeasureY
-        txtLZ.Text = SaMeasureZ
+        txtLX.Text = SaMeasureX.ToString("F4") 'update measured point cordinate
+        txtLY.Text = SaMeasureY.ToString("F4")
+        txtLZ.Text = SaMeasureZ.ToString("F4")
         'update private data 
         txtPLX.Text = SaMeasureLastX
         txtPLY.Text = SaMeasureLastY
@@ -500,10 +500,6 @@ Friend Class frmIRCal_SA
                 XCoord.Text = GoToX.ToString("F3")
                 YCoord.Text = GoToY.ToString("F3")
                 ZCoord.Text = GoToZ.ToString("F3")
-
-                XCoord.Text = GoToX
-                YCoord.Text = GoToY
-                ZCoord.Text = GoToZ
 
                 wasNotUsed = True
                 ' Design a step in the SDK script to construct a Point in working co-ordinates

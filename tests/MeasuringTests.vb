@@ -53,7 +53,7 @@ Public Class MeasuringTests
                 Assert.Equal("1100.5 30.25 600.75", String.Join(" ", Variable("MEASUREX"), Variable("MEASUREY"), Variable("MEASUREZ")))
                 Assert.Equal(CSng(umag), Variable("MAXDEV"))
                 With MainForm
-                    Assert.Equal({"1100.5", "1000.5000", "0.0000", "0.000", umag.ToString("F3")}, {.txtLX.Text, .txtPLX.Text, .txtDX.Text, .txtDXYZ.Text, .txtMaxDev.Text})
+                    Assert.Equal({"1100.5000", "1000.5000", "0.0000", "0.000", umag.ToString("F3")}, {.txtLX.Text, .txtPLX.Text, .txtDX.Text, .txtDXYZ.Text, .txtMaxDev.Text})
                     Assert.StartsWith("Successful Measurement P2 (X, Y, Z, MaxDev) = (1,100.500, 30.250, 600.750, 0.039)", .txtPoints.Text)
                 End With
             End Sub)
