@@ -91,7 +91,7 @@ Friend Class frmIRCal_SA
     Private PointConstruted As String = "NOT VALID POINT"
     Private PointMeasured As String = "NOT VALID POINT"
 
-    Private rCode As Long ' SA API result code variable
+    Private rCode As Integer ' SA API result code variable
     Dim SaMeasureX As Double
     Dim SaMeasureY As Double
     Dim SaMeasureZ As Double
@@ -207,7 +207,7 @@ Friend Class frmIRCal_SA
         Dim wasNotUsed As Boolean = True
         Dim connectErrorCode As Integer
 
-        Dim rCode As Long = 0
+        Dim rCode As Integer = 0
 
         ' create robot object
         mobjrobot = New FRRobot.FRCRobot
@@ -268,9 +268,7 @@ Friend Class frmIRCal_SA
 
             ' 2 is MPStatus.DoneSuccess. Any other result only warns, and startup continues with
             ' SA's current ADM radius.
-            Dim temp_rCode As Integer = rCode
-            NRKSdk.GetMPStepResult(temp_rCode)
-            rCode = temp_rCode
+            NRKSdk.GetMPStepResult(rCode)
 
             'if ADM is off then
             If rCode <> 2 Then
@@ -433,9 +431,7 @@ Friend Class frmIRCal_SA
                 wasNotUsed = NRKSdk.ExecuteStep
                 If wasNotUsed Then
                     ' Retrieve the result for the step
-                    Dim temp_rCode As Integer = rCode
-                    NRKSdk.GetMPStepResult(temp_rCode)
-                    rCode = temp_rCode
+                    NRKSdk.GetMPStepResult(rCode)
 
                     If rCode = MPStatus.DoneSuccess Then
                         'If the point is found, then delete the previous constructed point
@@ -471,9 +467,7 @@ Friend Class frmIRCal_SA
                 NRKSdk.SetPointNameArg("WildCard Selection Names", SA_CALIBRATION_COLLECTION, SA_CONSTRUCT_GROUP, Point2Construct)
                 wasNotUsed = NRKSdk.ExecuteStep
                 If wasNotUsed Then
-                    Dim temp_rCode As Integer = rCode
-                    NRKSdk.GetMPStepResult(temp_rCode)
-                    rCode = temp_rCode
+                    NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         iMeasureState = MeasurementState.ConstructOnePoint
                         'reset RetryCount
@@ -510,9 +504,7 @@ Friend Class frmIRCal_SA
                 NRKSdk.SetPointNameArg("Point Name", SA_CALIBRATION_COLLECTION, SA_CONSTRUCT_GROUP, Point2Construct)
                 wasNotUsed = NRKSdk.ExecuteStep
                 If wasNotUsed Then
-                    Dim temp_rCode As Integer = rCode
-                    NRKSdk.GetMPStepResult(temp_rCode)
-                    rCode = temp_rCode
+                    NRKSdk.GetMPStepResult(rCode)
                     ' On DoneMinorError the state is left unchanged, so the next tick runs this
                     ' step again for the same point.
                     If rCode = MPStatus.DoneSuccess Then
@@ -552,9 +544,7 @@ Friend Class frmIRCal_SA
                 NRKSdk.SetBoolArg("Measure Immediately", True)
                 wasNotUsed = NRKSdk.ExecuteStep
                 If wasNotUsed Then
-                    Dim temp_rCode As Integer = rCode
-                    NRKSdk.GetMPStepResult(temp_rCode)
-                    rCode = temp_rCode
+                    NRKSdk.GetMPStepResult(rCode)
                     ' On DoneMinorError the state is left unchanged, so the next tick measures the
                     ' same constructed point again.
                     If (rCode = MPStatus.DoneSuccess) Then
@@ -589,9 +579,7 @@ Friend Class frmIRCal_SA
                 NRKSdk.SetPointNameArg("Point Name", SA_CALIBRATION_COLLECTION, SA_MEASURE_GROUP, PointMeasured)
                 wasNotUsed = NRKSdk.ExecuteStep
                 If wasNotUsed Then
-                    Dim temp_rCode As Integer = rCode
-                    NRKSdk.GetMPStepResult(temp_rCode)
-                    rCode = temp_rCode
+                    NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         ' These are the coordinates compared with GoToX, GoToY and GoToZ in
                         ' SetAllLaserTrackerData.
@@ -643,9 +631,7 @@ Friend Class frmIRCal_SA
 
                 wasNotUsed = NRKSdk.ExecuteStep
                 If wasNotUsed Then
-                    Dim temp_rCode As Integer = rCode
-                    NRKSdk.GetMPStepResult(temp_rCode)
-                    rCode = temp_rCode
+                    NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         iMeasureState = MeasurementState.ReadMeasuredPointProperty
                     Else
@@ -669,10 +655,7 @@ Friend Class frmIRCal_SA
                 wasNotUsed = NRKSdk.ExecuteStep
 
                 If wasNotUsed Then
-                    Dim temp_rCode As Integer
-                    temp_rCode = rCode
-                    NRKSdk.GetMPStepResult(temp_rCode)
-                    rCode = temp_rCode
+                    NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         NRKSdk.GetDoubleArg("Planar Offset", PlanarOffset)
                         NRKSdk.GetDoubleArg("Radial Offset", RadialOffset)
