@@ -266,12 +266,12 @@ Friend Class frmIRCal_SA
             'make the step's execute function call
             NRKSdk.ExecuteStep()
 
-            ' 2 is MPStatus.DoneSuccess. Any other result only warns, and startup continues with
-            ' SA's current ADM radius.
+            ' Any result other than DoneSuccess only warns, and startup continues with SA's current
+            ' ADM radius.
             NRKSdk.GetMPStepResult(rCode)
 
             'if ADM is off then
-            If rCode <> 2 Then
+            If rCode <> MPStatus.DoneSuccess Then
                 MsgBox("Failed to set ADM search radius. Use current setting from SA.")
             End If
         End If ' end of check ADM status
