@@ -204,7 +204,6 @@ Friend Class frmIRCal_SA
     ''' </summary>
     Private Sub frmIRCal_SA_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim InstrumentToSearch As String
-        Dim wasNotUsed As Boolean = True
         Dim connectErrorCode As Integer
 
         Dim rCode As Integer = 0
@@ -231,8 +230,6 @@ Friend Class frmIRCal_SA
 
         ' show frmConnect form
         frmConnect.ShowDialog()
-
-        Dim donotstoretextbox_ip As Boolean = True
 
         ' create new SDK object
         NRKSdk = New SpatialAnalyzerSDK.SpatialAnalyzerSDK
@@ -400,7 +397,7 @@ Friend Class frmIRCal_SA
         Dim PlanarOffset As Double
         Dim RadialOffset As Double
 
-        Dim wasNotUsed As Boolean
+        Dim stepExecuted As Boolean
 
         Select Case iMeasureState
 
@@ -420,7 +417,6 @@ Friend Class frmIRCal_SA
                 Point2Construct = SA_DEFAULT_CONSTRUCT_PT_NAME + PointIndexString
 
                 ' 1. Check if the defined constructed point exists
-                wasNotUsed = True
                 ' Get Point Coordinate is used here only as an existence test. DoneSuccess means
                 ' the point exists, and any other result is taken as absent.
                 NRKSdk.SetStep("Get Point Coordinate")
@@ -428,8 +424,8 @@ Friend Class frmIRCal_SA
                 NRKSdk.SetPointNameArg("Point Name", SA_CALIBRATION_COLLECTION, SA_CONSTRUCT_GROUP, Point2Construct) '(ByVal sname As String, ByVal svalue As String, ByVal sgrp As String, ByVal spt As String)
                 ' A False return from ExecuteStep is reported as ExecuteStopError, which is kept
                 ' apart from a failed step result.
-                wasNotUsed = NRKSdk.ExecuteStep
-                If wasNotUsed Then
+                stepExecuted = NRKSdk.ExecuteStep
+                If stepExecuted Then
                     ' Retrieve the result for the step
                     NRKSdk.GetMPStepResult(rCode)
 
@@ -461,12 +457,11 @@ Friend Class frmIRCal_SA
                 CollectionNameList(0) = SA_CONSTRUCT_GROUP
                 Dim oColl As Object = New VariantWrapper(CollectionNameList)
 
-                wasNotUsed = True
                 NRKSdk.SetStep("Delete Points WildCard Selection")
                 NRKSdk.SetCollectionObjectNameRefListArg("Groups to Delete From", oColl)
                 NRKSdk.SetPointNameArg("WildCard Selection Names", SA_CALIBRATION_COLLECTION, SA_CONSTRUCT_GROUP, Point2Construct)
-                wasNotUsed = NRKSdk.ExecuteStep
-                If wasNotUsed Then
+                stepExecuted = NRKSdk.ExecuteStep
+                If stepExecuted Then
                     NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         iMeasureState = MeasurementState.ConstructOnePoint
@@ -495,15 +490,14 @@ Friend Class frmIRCal_SA
                 YCoord.Text = GoToY.ToString("F3")
                 ZCoord.Text = GoToZ.ToString("F3")
 
-                wasNotUsed = True
                 ' Design a step in the SDK script to construct a Point in working co-ordinates
                 NRKSdk.SetStep("Construct a Point in Working Coordinates")
                 ' The commanded robot target becomes the nominal point that the tracker measures
                 ' against.
                 NRKSdk.SetVectorArg("Working Coordinates", GoToX, GoToY, GoToZ)
                 NRKSdk.SetPointNameArg("Point Name", SA_CALIBRATION_COLLECTION, SA_CONSTRUCT_GROUP, Point2Construct)
-                wasNotUsed = NRKSdk.ExecuteStep
-                If wasNotUsed Then
+                stepExecuted = NRKSdk.ExecuteStep
+                If stepExecuted Then
                     NRKSdk.GetMPStepResult(rCode)
                     ' On DoneMinorError the state is left unchanged, so the next tick runs this
                     ' step again for the same point.
@@ -536,14 +530,13 @@ Friend Class frmIRCal_SA
 
                 showStatusText(iMeasureState)
 
-                wasNotUsed = True
                 NRKSdk.SetStep("Measure Existing Single Point")
                 NRKSdk.SetColInstIdArg("Instrument ID", SA_CALIBRATION_COLLECTION, LASER_TRACKER_INSTRU_ID)
                 NRKSdk.SetPointNameArg("Existing Target ID", SA_CALIBRATION_COLLECTION, SA_CONSTRUCT_GROUP, PointConstruted)
                 NRKSdk.SetCollectionObjectNameArg("Group name for new point", SA_CALIBRATION_COLLECTION, SA_MEASURE_GROUP)
                 NRKSdk.SetBoolArg("Measure Immediately", True)
-                wasNotUsed = NRKSdk.ExecuteStep
-                If wasNotUsed Then
+                stepExecuted = NRKSdk.ExecuteStep
+                If stepExecuted Then
                     NRKSdk.GetMPStepResult(rCode)
                     ' On DoneMinorError the state is left unchanged, so the next tick measures the
                     ' same constructed point again.
@@ -574,11 +567,10 @@ Friend Class frmIRCal_SA
                 showStatusText(iMeasureState)
 
                 ' get point cartesian coordinates by passing a string to the step
-                wasNotUsed = True
                 NRKSdk.SetStep("Get Point Coordinate")
                 NRKSdk.SetPointNameArg("Point Name", SA_CALIBRATION_COLLECTION, SA_MEASURE_GROUP, PointMeasured)
-                wasNotUsed = NRKSdk.ExecuteStep
-                If wasNotUsed Then
+                stepExecuted = NRKSdk.ExecuteStep
+                If stepExecuted Then
                     NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         ' These are the coordinates compared with GoToX, GoToY and GoToZ in
@@ -613,7 +605,6 @@ Friend Class frmIRCal_SA
 
                 ' The collection and group names in the point name string are literals and must
                 ' stay equal to SA_CALIBRATION_COLLECTION and SA_MEASURE_GROUP.
-                wasNotUsed = True
                 ' Create an array of point names
                 Dim PointNames(1) As Object
                 ' the Object Name is 'collection::group::point'.
@@ -629,8 +620,8 @@ Friend Class frmIRCal_SA
                 ' from the point.
                 NRKSdk.SetIntegerArg("Number of Samples", NUMBER_OF_SAMPLES)
 
-                wasNotUsed = NRKSdk.ExecuteStep
-                If wasNotUsed Then
+                stepExecuted = NRKSdk.ExecuteStep
+                If stepExecuted Then
                     NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         iMeasureState = MeasurementState.ReadMeasuredPointProperty
@@ -649,12 +640,11 @@ Friend Class frmIRCal_SA
 
                 showStatusText(iMeasureState)
 
-                wasNotUsed = True
                 NRKSdk.SetStep("Get Point Properties")
                 NRKSdk.SetPointNameArg("Point Name", SA_CALIBRATION_COLLECTION, SA_MEASURE_GROUP, PointMeasured)
-                wasNotUsed = NRKSdk.ExecuteStep
+                stepExecuted = NRKSdk.ExecuteStep
 
-                If wasNotUsed Then
+                If stepExecuted Then
                     NRKSdk.GetMPStepResult(rCode)
                     If rCode = MPStatus.DoneSuccess Then
                         NRKSdk.GetDoubleArg("Planar Offset", PlanarOffset)
@@ -714,7 +704,6 @@ Friend Class frmIRCal_SA
 
                     bProcessing = False
 
-                    wasNotUsed = True
                     ' The last values are updated after the send, so a skip leaves 99999 as the
                     ' last value and the next real reading is compared against it. PointIndex also
                     ' advances after a skip, so every reply, real or skipped, moves the next
@@ -729,7 +718,6 @@ Friend Class frmIRCal_SA
                     ' This is reached when any axis equals the last send. The error handler turns
                     ' it into a skip reply instead of stopping.
                     txtPoints.Text = "Measuring failed because of same last result" + vbCrLf + txtPoints.Text
-                    wasNotUsed = True
 
                     'identical point with last measurement
                     ErrorCode = MeasurementError.IdentialPoint
