@@ -56,17 +56,9 @@ Friend Class frmIRCal_SA
     Private Const I_am_SA_PC As Short = 1
     Private Const SA_IP_ADDRESS As String = "localhost"
     Private Const LASER_TRACKER_INSTRU_ID As Integer = 0
-    ''' <summary>
-    ''' This must match the group name written out literally in the SetMeasuredPointUncertainty
-    ''' step.
-    ''' </summary>
     Private Const SA_MEASURE_GROUP As String = "MeasuredPointGroup"
     Private Const SA_CONSTRUCT_GROUP As String = "ConstructedPointGroup"
     Private Const SA_DEFAULT_CONSTRUCT_PT_NAME As String = "P"
-    ''' <summary>
-    ''' This must match the collection name written out literally in the SetMeasuredPointUncertainty
-    ''' step.
-    ''' </summary>
     Private Const SA_CALIBRATION_COLLECTION As String = "IRCalSACollection"
     Private Const NUMBER_OF_SAMPLES As Long = 1000
     Private Const ONE_HUNDRED_MM As String = "3.93701"
@@ -603,13 +595,11 @@ Friend Class frmIRCal_SA
 
                 showStatusText(iMeasureState)
 
-                ' The collection and group names in the point name string are literals and must
-                ' stay equal to SA_CALIBRATION_COLLECTION and SA_MEASURE_GROUP.
                 ' Create an array of point names
                 Dim PointNames(1) As Object
                 ' the Object Name is 'collection::group::point'.
                 ' insert a point name into the point name array to be tested and updated
-                PointNames(0) = "IRCalSACollection::MeasuredPointGroup::" + PointMeasured
+                PointNames(0) = SA_CALIBRATION_COLLECTION + "::" + SA_MEASURE_GROUP + "::" + PointMeasured
                 Dim PointNameArray As Object = New VariantWrapper(PointNames)
 
                 ' Design a step in the SDK script to Set Point Uncertainty
