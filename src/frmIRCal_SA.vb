@@ -284,8 +284,8 @@ Friend Class frmIRCal_SA
     End Sub
 
     ''' <summary>
-    ''' This fills the measured, previous, deviation and max-dev boxes. The last block sets them
-    ''' again with fixed decimals: F4 for positions and axis errors, F3 for total error and max dev.
+    ''' This fills the measured, previous, deviation and max-dev boxes with fixed decimals: F4 for
+    ''' positions and axis errors, F3 for total error and max dev.
     ''' </summary>
     Private Sub SetAllLaserTrackerData()
         Dim Dx As Double, Dy As Double, Dz As Double, Dxyz As Double
@@ -300,17 +300,6 @@ Friend Class frmIRCal_SA
         txtLX.Text = SaMeasureX.ToString("F4") 'update measured point cordinate
         txtLY.Text = SaMeasureY.ToString("F4")
         txtLZ.Text = SaMeasureZ.ToString("F4")
-        'update private data 
-        txtPLX.Text = SaMeasureLastX
-        txtPLY.Text = SaMeasureLastY
-        txtPLZ.Text = SaMeasureLastZ
-
-        txtDX.Text = Dx
-        txtDY.Text = Dy
-        txtDZ.Text = Dz
-        txtDXYZ.Text = Dxyz
-        txtMaxDev.Text = SaMeasureMaxDev
-
         'update private data  
         txtPLX.Text = SaMeasureLastX.ToString("F4")
         txtPLY.Text = SaMeasureLastY.ToString("F4")
