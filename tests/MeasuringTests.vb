@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports ircal_sa
 
-''' <summary>Jobs 1 to 8: the connect dialog, both connections and the measuring cycle, through the main form.</summary>
+''' <summary>The connect dialog, both connections and the measuring cycle, through the main form.</summary>
 Public Class MeasuringTests
     <Fact>
     Public Sub ConnectDialogShowsTheHeldAddressesAndHandsOnTheTypedOnes()

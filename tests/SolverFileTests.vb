@@ -1,7 +1,7 @@
 Imports System.IO
 Imports ircal_sa
 
-''' <summary>Jobs 9 and 10: the solver's parameter file and the findUnknowns form.</summary>
+''' <summary>The solver's parameter file and the findUnknowns form.</summary>
 Public Class SolverFileTests
     <Fact>
     Public Sub MakeDHWritesTheRobotsValuesInFixedColumns()
