@@ -297,9 +297,7 @@ Friend Class frmIRCal_SA
         Dz = GoToZ - SaMeasureZ
 
         Dxyz = System.Math.Sqrt(Dx * Dx + Dy * Dy + Dz * Dz)
-        txtLX.Text = SaMeasureX.ToString("F4") 'update measured point cordinate
-        txtLY.Text = SaMeasureY.ToString("F4")
-        txtLZ.Text = SaMeasureZ.ToString("F4")
+        SetCurLaserTrackerData()
         'update private data  
         txtPLX.Text = SaMeasureLastX.ToString("F4")
         txtPLY.Text = SaMeasureLastY.ToString("F4")
